@@ -1,7 +1,8 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-''' <summary>Runs a test as the program's UI thread does: its own STA thread with a Windows Forms
-''' message context, so each test gets fresh default form instances.</summary>
+''' <summary>Runs each test on one STA thread with a Windows Forms message context, as the program's
+''' UI thread (Mono posts that context's callbacks to the thread that made it first); the forms a
+''' test opened are disposed after it, so each test gets fresh default form instances.</summary>
 Friend Module Ui
     Friend ReadOnly Property Settings As Global.Sniper.My.MySettings
         Get
@@ -23,20 +24,40 @@ Friend Module Ui
         Return MainForm
     End Function
 
-    Friend Sub Run(Body As Action)
-        Dim Failure As Exception = Nothing
+    Private ReadOnly Work As New Concurrent.BlockingCollection(Of Action)
+    Private ReadOnly UiThread As Thread = StartUi()
+
+    Private Function StartUi() As Thread
         Dim T As New Thread(Sub()
                                 SynchronizationContext.SetSynchronizationContext(New WindowsFormsSynchronizationContext())
-                                Try
-                                    Settings.Reload()
-                                    Body()
-                                Catch ex As Exception
-                                    Failure = ex
-                                End Try
-                            End Sub)
+                                For Each Item In Work.GetConsumingEnumerable()
+                                    Item()
+                                Next
+                            End Sub) With {.IsBackground = True}
         T.SetApartmentState(ApartmentState.STA)
         T.Start()
-        T.Join()
+        Return T
+    End Function
+
+    Friend Sub Run(Body As Action)
+        Dim Failure As Exception = Nothing
+        Using Done As New ManualResetEventSlim
+            Work.Add(Sub()
+                         Try
+                             Settings.Reload()
+                             Body()
+                         Catch ex As Exception
+                             Failure = ex
+                         Finally
+                             For Each Open In Application.OpenForms.Cast(Of Form)().ToList()
+                                 Open.Dispose()
+                             Next
+                             Global.Sniper.My.MyProject.Forms.Form1 = Nothing
+                             Done.Set()
+                         End Try
+                     End Sub)
+            Done.Wait()
+        End Using
         If Failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(Failure).Throw()
     End Sub
 

@@ -832,6 +832,15 @@ Namespace My
                 Me("FirstWord") = value
             End Set
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://www.google.com/search?q=")>  _
+        Public ReadOnly Property SearchURL() As String
+            Get
+                Return CType(Me("SearchURL"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
