@@ -25,6 +25,7 @@ Friend Module Ui
     End Function
 
     Private ReadOnly Work As New Concurrent.BlockingCollection(Of Action)
+    Private ReadOnly Pending As New List(Of Windows.Forms.Timer)
     Private ReadOnly UiThread As Thread = StartUi()
 
     Private Function StartUi() As Thread
@@ -49,6 +50,8 @@ Friend Module Ui
                          Catch ex As Exception
                              Failure = ex
                          Finally
+                             Pending.ForEach(Sub(Tick) Tick.Dispose())
+                             Pending.Clear()
                              For Each Open In Application.OpenForms.Cast(Of Form)().ToList()
                                  Open.Dispose()
                              Next
@@ -64,6 +67,7 @@ Friend Module Ui
     ''' <summary>Answers the next modal dialog of type F once it is shown.</summary>
     Friend Sub Answer(Of F As Form)(Act As Action(Of F))
         Dim Tick As New Windows.Forms.Timer With {.Interval = 50}
+        Pending.Add(Tick)
         AddHandler Tick.Tick, Sub()
                                   Dim Dialog = Application.OpenForms.OfType(Of F).FirstOrDefault(Function(x) x.Modal)
                                   If Dialog Is Nothing Then Exit Sub
