@@ -156,10 +156,11 @@ Public Class Form1
     Public Sub FavoriteRecord(ByVal Msg As String, ByVal Name As String, ByVal Append As Boolean)
         Dim Folder As String = Path.Combine(Application.StartupPath, "log")
         Directory.CreateDirectory(Folder)
+        Dim Record As String = Path.Combine(Folder, Name & ".txt")
         If Append Then
-            File.AppendAllText(Path.Combine(Folder, Name & ".txt"), Msg & vbLf)
+            File.AppendAllText(Record, Msg & vbLf)
         Else
-            File.WriteAllText(Path.Combine(Folder, Name & ".txt"), Msg & vbLf)
+            File.WriteAllText(Record, Msg & vbLf)
         End If
     End Sub
 
