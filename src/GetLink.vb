@@ -546,8 +546,9 @@ Public Class GetLink
                 Else
                     ' ignoreFlag 0 means keep, above 0 means include words are missing, and -1
                     ' means excluded. In AND mode each word found counts down; for example,
-                    ' "news,sport" starts at 2 and reaches 0 only if both are present.
-                    ignoreFlag = URLWords.Length
+                    ' "news,sport" starts at 2 and reaches 0 only if both are present. With no
+                    ' include words it starts at 0, so only the exclude words drop a link.
+                    ignoreFlag = If(URLWord = "", 0, URLWords.Length)
                     For Each strwd As String In URLWords
                         If tmpstring.Contains(strwd) = True Then
                             If strwd <> "" Then

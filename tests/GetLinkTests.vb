@@ -43,8 +43,10 @@ Public Class GetLinkTests
                 Link.Word = "alpine,news"
                 Assert.Equal({News}, Link.NextLayerHtml(Html, Page, False, 2))
                 Link.WordLogic = False
-                Link.Word = "alpine"
+                Link.Word = ""
                 Link.NGword = "twitter"
+                Assert.Equal({Huts, Sjis, Lake, Map, News}, Link.NextLayerHtml(Html, Page, False, 2))
+                Link.Word = "alpine"
                 Assert.Equal({News}, Link.NextLayerHtml(Html, Page, False, 2))
                 Link.Word = "zzz"
                 Assert.Equal({CType(Nothing, String)}, Link.NextLayerHtml(Html, Page, False, 2))
