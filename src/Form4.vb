@@ -84,6 +84,17 @@ Public Class Form4
         Edit = True
     End Sub
 
+    ''' <summary>
+    ''' Enter ends a typed line with vbCrLf, as on Windows, where Mono would put a bare line feed
+    ''' that the entries are not split by.
+    ''' </summary>
+    Private Sub TextBox1_KeyPress(sender As Object, e As KeyPressEventArgs) Handles TextBox1.KeyPress, TextBox2.KeyPress
+        If e.KeyChar = vbCr Then
+            CType(sender, TextBox).SelectedText = vbCrLf
+            e.Handled = True
+        End If
+    End Sub
+
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
         If Compare = True Then
             If Tfocus = 1 Then

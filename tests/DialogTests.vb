@@ -51,6 +51,23 @@ Public Class DialogTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Form4_SavesLinesTypedWithEnter_AsEntries()
+        Run(Sub()
+                Answer(Of Form4)(Sub(f)
+                                     f.TextBox2.Text = "y"
+                                     f.TextBox2.Select(1, 0)
+                                     ' Enter as the box gets it from the keyboard: a WM_CHAR message of vbCr.
+                                     GetType(TextBox).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                                         Invoke(f.TextBox2, {Message.Create(f.TextBox2.Handle, &H102, New IntPtr(13), IntPtr.Zero)})
+                                     f.TextBox2.SelectedText = "z"
+                                     f.Button1.PerformClick()
+                                 End Sub)
+                ShowMain().Button3.PerformClick()
+                Assert.Equal("y\z", Settings.Avoid2)
+            End Sub)
+    End Sub
+
     Private Function OpenForm4(Avoid As String, Avoid2 As String) As Form4
         Settings.Avoid = Avoid
         Settings.Avoid2 = Avoid2
