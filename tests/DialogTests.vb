@@ -68,6 +68,23 @@ Public Class DialogTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Settings_SavedUnchanged_LoadBackAsTheirDefaults()
+        Run(Sub()
+                Try
+                    Dim X = Settings.LocationX
+                    Settings.Save()
+                    Settings.Reload()
+                    Assert.Equal("2ch\5ch\wikipedia\twitter\google\lotus.kuee", Settings.Avoid)
+                    Assert.Equal("KeyWordを入力", Settings.KeyWord)
+                Finally
+                    ' Monoの設定ファイル（user.config）を消し、ほかのテストが読む既定値に戻す。
+                    File.Delete(CStr(GetType(Configuration.LocalFileSettingsProvider).Assembly.GetType("System.Configuration.CustomizableFileSettingsProvider").
+                                     GetProperty("UserLocalFullPath", Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).GetValue(Nothing)))
+                End Try
+            End Sub)
+    End Sub
+
     Private Function OpenForm4(Avoid As String, Avoid2 As String) As Form4
         Settings.Avoid = Avoid
         Settings.Avoid2 = Avoid2
