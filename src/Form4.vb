@@ -120,13 +120,13 @@ Public Class Form4
             If Tfocus = 1 Then
                 ' In single-box mode Button4 moves the selection between the two entries inside
                 ' the same box.
-                TextBox1.SelectionStart = TextBox1.Text.IndexOf(Belong2)
+                TextBox1.SelectionStart = LineIndexOf(TextBox1, Belong2)
                 TextBox1.SelectionLength = Belong2.Length
                 TextBox1.Focus()
                 TextBox1.ScrollToCaret()
                 Tfocus = 2
             Else
-                TextBox1.SelectionStart = TextBox1.Text.IndexOf(Belong1)
+                TextBox1.SelectionStart = LineIndexOf(TextBox1, Belong1)
                 TextBox1.SelectionLength = Belong1.Length
                 TextBox1.Focus()
                 TextBox1.ScrollToCaret()
@@ -134,13 +134,13 @@ Public Class Form4
             End If
         Else
             If Tfocus = 1 Then
-                TextBox2.SelectionStart = TextBox2.Text.IndexOf(Belong2)
+                TextBox2.SelectionStart = LineIndexOf(TextBox2, Belong2)
                 TextBox2.SelectionLength = Belong2.Length
                 TextBox2.Focus()
                 TextBox2.ScrollToCaret()
                 Tfocus = 2
             Else
-                TextBox2.SelectionStart = TextBox2.Text.IndexOf(Belong1)
+                TextBox2.SelectionStart = LineIndexOf(TextBox2, Belong1)
                 TextBox2.SelectionLength = Belong1.Length
                 TextBox2.Focus()
                 TextBox2.ScrollToCaret()
@@ -153,9 +153,10 @@ Public Class Form4
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
         If Compare = True Then
             If Tfocus = 1 Then
-                ' The +2 also removes the line break after the selected entry. Selecting "a.com"
-                ' in "a.com<CRLF>b.com<CRLF>" removes 7 characters and leaves "b.com<CRLF>".
-                TextBox1.Text = TextBox1.Text.Remove(TextBox1.SelectionStart, TextBox1.SelectionLength + 2)
+                ' The +2 also removes the line break after the selected entry, where there is one.
+                ' Selecting "a.com" in "a.com<CRLF>b.com<CRLF>" removes 7 characters and leaves
+                ' "b.com<CRLF>".
+                TextBox1.Text = TextBox1.Text.Remove(TextBox1.SelectionStart, Math.Min(TextBox1.SelectionLength + 2, TextBox1.TextLength - TextBox1.SelectionStart))
                 Display(TextBox1, TextBox1.Text)
                 ' With Done = 1 there is no advance, so the rescan starts one entry earlier than
                 ' the deleted one.
@@ -165,7 +166,7 @@ Public Class Form4
                 PosB = 0
                 Done = 1
             Else
-                TextBox2.Text = TextBox2.Text.Remove(TextBox2.SelectionStart, TextBox2.SelectionLength + 2)
+                TextBox2.Text = TextBox2.Text.Remove(TextBox2.SelectionStart, Math.Min(TextBox2.SelectionLength + 2, TextBox2.TextLength - TextBox2.SelectionStart))
                 Display(TextBox2, TextBox2.Text)
                 If PosB > 0 Then
                     PosB -= 1
@@ -176,27 +177,30 @@ Public Class Form4
             End If
         ElseIf Opposite = True Then
             If Tfocus = 1 Then
-                TextBox1.Text = TextBox1.Text.Remove(TextBox1.SelectionStart, TextBox1.SelectionLength + 2)
+                TextBox1.Text = TextBox1.Text.Remove(TextBox1.SelectionStart, Math.Min(TextBox1.SelectionLength + 2, TextBox1.TextLength - TextBox1.SelectionStart))
                 Display(TextBox1, TextBox1.Text)
             Else
-                TextBox2.Text = TextBox2.Text.Remove(TextBox2.SelectionStart, TextBox2.SelectionLength + 2)
+                TextBox2.Text = TextBox2.Text.Remove(TextBox2.SelectionStart, Math.Min(TextBox2.SelectionLength + 2, TextBox2.TextLength - TextBox2.SelectionStart))
                 Display(TextBox2, TextBox2.Text)
             End If
         ElseIf Box = 1 Then
-            TextBox1.Text = TextBox1.Text.Remove(TextBox1.SelectionStart, TextBox1.SelectionLength + 2)
+            TextBox1.Text = TextBox1.Text.Remove(TextBox1.SelectionStart, Math.Min(TextBox1.SelectionLength + 2, TextBox1.TextLength - TextBox1.SelectionStart))
             Display(TextBox1, TextBox1.Text)
         Else
-            TextBox2.Text = TextBox2.Text.Remove(TextBox2.SelectionStart, TextBox2.SelectionLength + 2)
+            TextBox2.Text = TextBox2.Text.Remove(TextBox2.SelectionStart, Math.Min(TextBox2.SelectionLength + 2, TextBox2.TextLength - TextBox2.SelectionStart))
             Display(TextBox2, TextBox2.Text)
         End If
         ' Both search buttons come back after a deletion. The positions and Compare are kept, so
-        ' the next click continues the same search.
+        ' the next click continues the same search. The deleted pair's selection is gone, so
+        ' Button4 and Button6 wait for that click.
         Button3.Enabled = True
         Button3.BackColor = SystemColors.Control
         Button3.UseVisualStyleBackColor = True
         Button5.Enabled = True
         Button5.BackColor = SystemColors.Control
         Button5.UseVisualStyleBackColor = True
+        Button4.Enabled = False
+        Button6.Enabled = False
     End Sub
 
     Private Sub Display(Box As TextBox, Text As String)
@@ -219,20 +223,25 @@ Public Class Form4
         End If
     End Sub
 
+    ''' <summary>Boxの中でEntryだけの行の先頭位置を返す。その行がなければ-1。</summary>
+    Private Function LineIndexOf(Box As TextBox, Entry As String) As Integer
+        Return (vbCrLf & Box.Text & vbCrLf).IndexOf(vbCrLf & Entry & vbCrLf)
+    End Function
+
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         Dim Text1 As String = TextBox1.Text.Replace(vbCrLf, "\")
         Dim Text2 As String = TextBox2.Text.Replace(vbCrLf, "\")
         Dim urlA(), urlB() As String
         urlA = Text1.Split("\")
-        ' The last split element is dropped because the text is expected to end with a line break,
-        ' as Display writes it. For example, "a<CRLF>b<CRLF>" becomes {"a","b",""} and then
-        ' {"a","b"}. An empty box gives an empty array.
-        ReDim Preserve urlA(urlA.Length - 2)
+        ' The last split element is dropped when it is empty, after the line break that ends the
+        ' text as Display writes it. For example, "a<CRLF>b<CRLF>" becomes {"a","b",""} and then
+        ' {"a","b"}, while "a<CRLF>b" keeps both. An empty box gives an empty array.
+        If urlA(urlA.Length - 1) = "" Then ReDim Preserve urlA(urlA.Length - 2)
         ' PosA and PosB index these sorted copies, not the line order in the boxes. Each click
         ' rebuilds and re-sorts the copies, so deletions shift the positions.
         Array.Sort(urlA)
         urlB = Text2.Split("\")
-        ReDim Preserve urlB(urlB.Length - 2)
+        If urlB(urlB.Length - 1) = "" Then ReDim Preserve urlB(urlB.Length - 2)
         Array.Sort(urlB)
         Dim I, J As Integer
         Dim Found As Boolean = False
@@ -255,11 +264,11 @@ Public Class Form4
                     PosA = I
                     PosB = J
                     Same = urlA(I)
-                    TextBox2.SelectionStart = TextBox2.Text.IndexOf(urlB(J))
+                    TextBox2.SelectionStart = LineIndexOf(TextBox2, urlB(J))
                     TextBox2.SelectionLength = urlB(J).Length
                     TextBox2.Focus()
                     TextBox2.ScrollToCaret()
-                    TextBox1.SelectionStart = TextBox1.Text.IndexOf(urlA(I))
+                    TextBox1.SelectionStart = LineIndexOf(TextBox1, urlA(I))
                     TextBox1.SelectionLength = urlA(I).Length
                     TextBox1.Focus()
                     TextBox1.ScrollToCaret()
@@ -291,10 +300,10 @@ Public Class Form4
         Dim Text2 As String = TextBox2.Text.Replace(vbCrLf, "\")
         Dim urlA(), urlB() As String
         urlA = Text1.Split("\")
-        ReDim Preserve urlA(urlA.Length - 2)
+        If urlA(urlA.Length - 1) = "" Then ReDim Preserve urlA(urlA.Length - 2)
         Array.Sort(urlA)
         urlB = Text2.Split("\")
-        ReDim Preserve urlB(urlB.Length - 2)
+        If urlB(urlB.Length - 1) = "" Then ReDim Preserve urlB(urlB.Length - 2)
         Array.Sort(urlB)
         Dim I, J As Integer
         Dim Found As Boolean = False
@@ -312,13 +321,13 @@ Public Class Form4
                     PosCA = I + 1
                     If PosCA = urlA.Length Then PosCA = 0
                     Same = urlA(I)
-                    If TextBox2.Text.IndexOf(Belong2) > -1 Then
-                        TextBox2.SelectionStart = TextBox2.Text.IndexOf(Belong2)
+                    If LineIndexOf(TextBox2, Belong2) > -1 Then
+                        TextBox2.SelectionStart = LineIndexOf(TextBox2, Belong2)
                         TextBox2.SelectionLength = Belong2.Length
                     Else
                         TextBox2.SelectionLength = 0
                     End If
-                    TextBox1.SelectionStart = TextBox1.Text.IndexOf(Belong1)
+                    TextBox1.SelectionStart = LineIndexOf(TextBox1, Belong1)
                     TextBox1.SelectionLength = Belong1.Length
                     TextBox1.Focus()
                     TextBox1.ScrollToCaret()
@@ -342,13 +351,13 @@ Public Class Form4
                         PosCB = J + 1
                         If PosCB = urlB.Length Then PosCB = 0
                         Same = urlB(J)
-                        If TextBox1.Text.IndexOf(Belong1) > -1 Then
-                            TextBox1.SelectionStart = TextBox1.Text.IndexOf(Belong1)
+                        If LineIndexOf(TextBox1, Belong1) > -1 Then
+                            TextBox1.SelectionStart = LineIndexOf(TextBox1, Belong1)
                             TextBox1.SelectionLength = Belong1.Length
                         Else
                             TextBox1.SelectionLength = 0
                         End If
-                        TextBox2.SelectionStart = TextBox2.Text.IndexOf(Belong2)
+                        TextBox2.SelectionStart = LineIndexOf(TextBox2, Belong2)
                         TextBox2.SelectionLength = Belong2.Length
                         TextBox2.Focus()
                         TextBox2.ScrollToCaret()
@@ -395,8 +404,8 @@ Public Class Form4
         If J = 0 Then
             I = URL.IndexOf("/")
             ' This is true when the first "/" comes before the last character. "host/page" gives
-            ' SubStr "host/", while "host/" goes to the Else branch.
-            If I < URL.Length - 1 Then
+            ' SubStr "host/", while "host/" and "host" go to the Else branch.
+            If I > -1 And I < URL.Length - 1 Then
                 SubStr = URL.Substring(0, URL.IndexOf("/") + 1)
                 I = Array.IndexOf(urlA, SubStr)
                 If I > -1 Then
@@ -433,7 +442,7 @@ Public Class Form4
         Dim SuperStr As String = ""
         Belong2 = URL
         I = URL.IndexOf("/")
-        If I < URL.Length - 1 Then
+        If I > -1 And I < URL.Length - 1 Then
             SubStr = URL.Substring(0, URL.IndexOf("/") + 1)
             If Array.IndexOf(urlA, SubStr) > -1 Then
                 SuperStr = SubStr

@@ -96,14 +96,18 @@ Public Class DialogTests
     <Fact>
     Public Sub Form4_Duplicates_AreFoundMovedBetweenAndDeleted()
         Run(Sub()
-                Dim f = OpenForm4("a.com\b.com\c.com", "b.com\d.com")
+                Dim f = OpenForm4("a.com\b.com\c.com", "xb.com\d.com")
+                ' 最後の行を改行なしで書き足す。
+                f.TextBox2.Text &= "b.com"
                 f.Button3.PerformClick()
                 Assert.Equal("b.com", f.TextBox1.SelectedText)
+                Assert.Equal(15, f.TextBox2.SelectionStart)
                 Assert.Equal("b.com", f.TextBox2.SelectedText)
                 Assert.True(f.Button6.Enabled)
                 f.Button4.PerformClick()
                 f.Button6.PerformClick()
-                Assert.Equal("d.com" & vbCrLf, f.TextBox2.Text)
+                f.Button6.PerformClick()
+                Assert.Equal("xb.com" & vbCrLf & "d.com" & vbCrLf, f.TextBox2.Text)
                 Assert.Contains("b.com", f.TextBox1.Text)
                 f.Button3.PerformClick()
                 Assert.False(f.Button6.Enabled)
@@ -129,6 +133,15 @@ Public Class DialogTests
                 Assert.Equal("host/page", f.TextBox1.SelectedText)
                 f.Button6.PerformClick()
                 Assert.Equal("host/" & vbCrLf, f.TextBox1.Text)
+
+                ' 「/」のない項目は、含む項目と比べる。一覧1でも一覧2でも。
+                f = OpenForm4("google\mail.google.com", "yahoo\news.yahoo")
+                f.Button5.PerformClick()
+                f.Button4.PerformClick()
+                Assert.Equal("mail.google.com", f.TextBox1.SelectedText)
+                f.Button5.PerformClick()
+                f.Button4.PerformClick()
+                Assert.Equal("news.yahoo", f.TextBox2.SelectedText)
             End Sub)
     End Sub
 
