@@ -226,7 +226,7 @@ Public Class GetLink
                 Dim Msg As String = "Html取得に失敗＠GetURLsNext2" & vbLf & "URL:" & nextGoogle & vbLf & "URLS(0):" & retURLs(0) & vbLf & "html:" & subhtml.ToString
                 Form1.FavoriteRecord(Msg, "SysError2", False)
             End If
-            If ErrorFlag = True Or wHalt = True Then
+            If (ErrorFlag = True And OverTime = False) Or wHalt = True Then
                 Result = {"404Error"}
                 Return Result
             ElseIf OverTime = True Then
@@ -246,7 +246,7 @@ Public Class GetLink
     ''' downloaded twice. Any other name keeps the utf-8 text.
     ''' </summary>
     Public Function GetURLs(ByVal nextGoogle As String) As String
-        Dim Charsets() As String = {"iso-8059-1", "iso-2022-jp", "jis", "euc-jp", "shift_jis", "shift-jis", "sjis", "x-sjis", "ibm290"}
+        Dim Charsets() As String = {"iso-8859-1", "iso-2022-jp", "jis", "euc-jp", "shift_jis", "shift-jis", "sjis", "x-sjis", "ibm290"}
 
         Try
             ' OpenReadCallback reads Chartype when the response arrives, so it must be set
@@ -389,7 +389,7 @@ Public Class GetLink
 
         ' A halted request counts as a failure, so callers get the marker instead of a partial
         ' page.
-        If ErrorFlag = True Or wHalt = True Then
+        If (ErrorFlag = True And OverTime = False) Or wHalt = True Then
             Form1.ToolStripStatusLabel7.Text = "404Error"
             Threading.Thread.Sleep(1000)
             subhtml.Replace(subhtml.ToString(), "404Error")
