@@ -16,7 +16,7 @@ Public Class Form7
 
         Dim W, H, Gap, Y As Integer
 
-        Me.Location = New Point(Form1.Location.X + 8, ((Form1.Height - 234) / 2))
+        Me.Location = New Point(Form1.Location.X + 8, Form1.Location.Y + ((Form1.Height - 234) / 2))
 
         'TextBox1の背景色を白色にしたいが、Windowsフォーム デザイナー上では
         'Panel上にTextBoxを貼り付けてもBackColorの設定ができないため、
@@ -282,7 +282,8 @@ Public Class Form7
         PictureBox1.Size = New Size(800, 512)
 
         ' 大きな数値で設定されているPictureBox上に文字列を描画
-        Dim g As Graphics = Graphics.FromImage(New Bitmap(PictureBox1.Width, PictureBox1.Height))
+        Dim bmp As Bitmap = New Bitmap(PictureBox1.Width, PictureBox1.Height)
+        Dim g As Graphics = Graphics.FromImage(bmp)
         myFont = My.Settings.font
         Dim Width, Height, Height2 As Integer, f As SizeF
         Dim measureFont As New Font(myFont.Name, Point)
@@ -293,6 +294,7 @@ Public Class Form7
         ' 文字列の大きさを幅800で計測し、800を超えていれば幅を800とする
         f = g.MeasureString(str, measureFont, 800, myStringFormat)
         g.Dispose()
+        bmp.Dispose()
 
         ' Measuring at width 800 wraps longer text, so height grows with the number of lines.
         If f.Width > 800 Then
@@ -311,13 +313,15 @@ Public Class Form7
             ' gives 276 px for the pattern.
             PictureBox1.Size = New Size(Width - 24, 512)
 
-            Dim g1 As Graphics = Graphics.FromImage(New Bitmap(PictureBox1.Width, PictureBox1.Height))
+            Dim bmp1 As Bitmap = New Bitmap(PictureBox1.Width, PictureBox1.Height)
+            Dim g1 As Graphics = Graphics.FromImage(bmp1)
             g1.DrawString(pattern, measureFont, Brushes.Black, 0, 0, myStringFormat)
             f = g1.MeasureString(pattern, measureFont, Width - 24, myStringFormat)
             Height2 = f.Height
             measureFont.Dispose()
             myStringFormat.Dispose()
             g1.Dispose()
+            bmp1.Dispose()
         Else
             measureFont.Dispose()
             myStringFormat.Dispose()
