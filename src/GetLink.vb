@@ -89,11 +89,11 @@ Public Class GetLink
     ''' <summary>
     ''' When true, NextLayerHtml skips the keyword filter but still drops media links.
     ''' </summary>
-    Public Property WordThrough As String
+    Public Property WordThrough As Boolean
         Get
             Return Through
         End Get
-        Set(ByVal Value As String)
+        Set(ByVal Value As Boolean)
             Through = Value
         End Set
     End Property
