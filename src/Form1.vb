@@ -67,7 +67,7 @@ Public Class Form1
         Link.NGword = My.Settings.NGwords
         Link.WordThrough = My.Settings.Through
         Link.WordLogic = My.Settings.WordAnd
-        Link.OvetTime = My.Settings.CiteTimeOut
+        Link.TimeOut = My.Settings.CiteTimeOut
         Link.Halt = False
         ListBox1.Items.Clear()
         ReDim NoUse(0)

@@ -157,7 +157,7 @@ Public Class GetLink
     ''' <summary>
     ''' Timeout in seconds, compared against the time elapsed since the request started.
     ''' </summary>
-    Public Property OvetTime() As Integer
+    Public Property TimeOut() As Integer
         Get
             Return CiteTimeOut
         End Get
