@@ -255,11 +255,11 @@ Public Class GetLink
             wcGetHtml(nextGoogle)
             ' Matches both <meta charset="x"> and content="text/html; charset=x"; only the
             ' first match is used.
-            Dim Pattern As String = "<[^>]*\bcharset\s*=\s*[""']*(?<Charset>[\w0-9-_]+)\b", Matchs As MatchCollection = PaternMatch(Pattern, subhtml.ToString)
-            If Matchs.Count > 0 Then
-                Dim strCharse As String = Matchs(0).Groups("Charset").Value.ToLower
-                If strCharse <> "utf8" And Array.IndexOf(Charsets, strCharse) > -1 Then
-                    Chartype = strCharse
+            Dim Pattern As String = "<[^>]*\bcharset\s*=\s*[""']*(?<Charset>[\w0-9-_]+)\b", Matches As MatchCollection = PatternMatch(Pattern, subhtml.ToString)
+            If Matches.Count > 0 Then
+                Dim strCharset As String = Matches(0).Groups("Charset").Value.ToLower
+                If strCharset <> "utf8" And Array.IndexOf(Charsets, strCharset) > -1 Then
+                    Chartype = strCharset
                     wcGetHtml(nextGoogle)
                 End If
             End If
@@ -316,14 +316,14 @@ Public Class GetLink
             StartTime = DateTime.Now
         Catch ex1 As Exception
             TryMessage &= "Xa"
-            Dim ErrMesagge As String = "--------------------------------------------------------" & vbLf & "■Xaエラー内容" & vbLf & "URL: " & NowURL.ToString & vbLf
+            Dim ErrMessage As String = "--------------------------------------------------------" & vbLf & "■Xaエラー内容" & vbLf & "URL: " & NowURL.ToString & vbLf
             If ex1.InnerException IsNot Nothing Then
-                ErrMesagge &= ex1.InnerException.ToString & vbLf
+                ErrMessage &= ex1.InnerException.ToString & vbLf
             Else
-                ErrMesagge &= ex1.Message & vbLf
+                ErrMessage &= ex1.Message & vbLf
             End If
-            ErrMesagge &= "--------------------------------------------------------" & vbLf
-            Form1.ProcessRecord(TryMessage & vbLf & ErrMesagge, "Process", True)
+            ErrMessage &= "--------------------------------------------------------" & vbLf
+            Form1.ProcessRecord(TryMessage & vbLf & ErrMessage, "Process", True)
             TryMessage = ""
         End Try
 
@@ -374,14 +374,14 @@ Public Class GetLink
         Catch ex1 As Exception
             sysError = True
             TryMessage &= "Xc"
-            Dim ErrMesagge As String = "--------------------------------------------------------" & vbLf & "■Xcエラー内容" & vbLf & "URL: " & NowURL.ToString & vbLf
+            Dim ErrMessage As String = "--------------------------------------------------------" & vbLf & "■Xcエラー内容" & vbLf & "URL: " & NowURL.ToString & vbLf
             If ex1.InnerException IsNot Nothing Then
-                ErrMesagge &= ex1.InnerException.ToString & vbLf
+                ErrMessage &= ex1.InnerException.ToString & vbLf
             Else
-                ErrMesagge &= ex1.Message & vbLf
+                ErrMessage &= ex1.Message & vbLf
             End If
-            ErrMesagge &= "--------------------------------------------------------" & vbLf
-            Form1.ProcessRecord(TryMessage & vbLf & ErrMesagge, "Process", True)
+            ErrMessage &= "--------------------------------------------------------" & vbLf
+            Form1.ProcessRecord(TryMessage & vbLf & ErrMessage, "Process", True)
             TryMessage = ""
         End Try
         TryMessage &= "□"
@@ -464,14 +464,14 @@ Public Class GetLink
     ''' 3 the next-page URL or "None". With no results it is {"None"}, with no next-page slot.
     ''' </summary>
     Public Function ExtractURL(ByVal html As StringBuilder, ByVal Page As Integer) As String()
-        Dim Matchs As MatchCollection, Pattern As String
+        Dim Matches As MatchCollection, Pattern As String
         Dim URLs(0) As String, intURL As Integer = 0
 
         Pattern = "<div\sclass=""[^""]+""><a\shref=""(?<URL>http[^""]+)"""
 
-        Matchs = PaternMatch(Pattern, html.ToString)
-        If Matchs.Count > 0 Then
-            For Each match As Match In Matchs
+        Matches = PatternMatch(Pattern, html.ToString)
+        If Matches.Count > 0 Then
+            For Each match As Match In Matches
                 ReDim Preserve URLs(intURL)
                 ' Only "%25" is decoded; other percent escapes stay as they are.
                 URLs(intURL) = match.Groups("URL").Value.Replace("%25", "%")
@@ -490,9 +490,9 @@ Public Class GetLink
         ' The next-page link is the anchor whose href comes right before id="pnnext"; only
         ' &amp; is decoded in it.
         Pattern = "\shref=""(?<URL>[^""]+)""\sid=""pnnext""\s"
-        Matchs = PaternMatch(Pattern, html.ToString)
-        If Matchs.Count > 0 Then
-            URLs(intURL) = Matchs(0).Groups("URL").Value
+        Matches = PatternMatch(Pattern, html.ToString)
+        If Matches.Count > 0 Then
+            URLs(intURL) = Matches(0).Groups("URL").Value
             If URLs(intURL).Contains("&amp;") Then
                 URLs(intURL) = URLs(intURL).Replace("&amp;", "&")
             End If
@@ -510,7 +510,7 @@ Public Class GetLink
     ''' A new Regex is built on each call. Multiline only affects ^ and $, which the current
     ''' patterns do not use.
     ''' </summary>
-    Public Function PaternMatch(ByVal Pattern As String, ByVal strhtml As String) As MatchCollection
+    Public Function PatternMatch(ByVal Pattern As String, ByVal strhtml As String) As MatchCollection
         Dim Ereg As New Regex(Pattern, RegexOptions.IgnoreCase Or RegexOptions.Multiline)
         Return Ereg.Matches(strhtml)
     End Function
@@ -521,7 +521,7 @@ Public Class GetLink
     ''' element that is Nothing.
     ''' </summary>
     Public Function NextLayerHtml(ByVal shtml As String, ByVal URL As String, ByVal htmlOnly As Boolean, ByVal sLayer As Integer) As String()
-        Dim Matchs As MatchCollection, Pattern As String, tmpstring As String
+        Dim Matches As MatchCollection, Pattern As String, tmpstring As String
         Dim ignoreExtension() As String = {".jpg", ".jpeg", ".gif", ".bmp", ".png", ".pdf", ".mp4", ".mp3", ".wmv", ".zip"}, ignoreFlag, URLCnt As Integer
         Dim linkURLs(0) As String
         If htmlOnly Then
@@ -532,11 +532,11 @@ Public Class GetLink
         Else
             Pattern = "<a(.*?|)\shref=(?<Quote>[""']*)(?<URL>[^#][^""'>]+)\k<Quote>[\s>]"
         End If
-        Matchs = PaternMatch(Pattern, shtml)
+        Matches = PatternMatch(Pattern, shtml)
 
-        If Matchs.Count > 0 Then
+        If Matches.Count > 0 Then
             URLCnt = 0
-            For Each match As Match In Matchs
+            For Each match As Match In Matches
                 tmpstring = match.Groups("URL").Value
                 tmpstring = Form1.RepairURL(tmpstring, URL)
                 ' With Through set, or both word lists blank, every link passes the keyword
