@@ -203,7 +203,7 @@ Public Class GetLink
     Public Function GetURLsNext(ByVal Word As String, ByVal nextGoogle As String, ByVal Page As Integer) As String()
         Form1.ToolStripStatusLabel7.Text = "Get_URLs" & Page.ToString
         GetURLs(nextGoogle)
-        Dim Result() As String, retURLs() As String = ExtractURL(subhtml, Page)
+        Dim retURLs() As String = ExtractURL(subhtml, Page)
 
         If bckError = True Then
             subhtml.Replace(subhtml.ToString(), "sysError")
@@ -227,11 +227,9 @@ Public Class GetLink
                 Form1.FavoriteRecord(Msg, "SysError2", False)
             End If
             If (ErrorFlag = True And OverTime = False) Or wHalt = True Then
-                Result = {"404Error"}
-                Return Result
+                Return {"404Error"}
             ElseIf OverTime = True Then
-                Result = {"TimeOver"}
-                Return Result
+                Return {"TimeOver"}
             Else
                 Return ExtractURL(subhtml, Page)
             End If
@@ -298,7 +296,7 @@ Public Class GetLink
     ''' at all.
     ''' </summary>
     Public Sub wcGetHtml(ByVal URL As String)
-        Dim tmpTime As Double, StartTime, NowTime As DateTime, TryMessage As String = ""
+        Dim tmpTime As Double, StartTime As DateTime, TryMessage As String = ""
 
         Form1.ToolStripStatusLabel7.Text = "Get_Html"
 
@@ -334,16 +332,14 @@ Public Class GetLink
             TryMessage &= "③"
             wc.OpenReadAsync(u)
             TryMessage &= "④"
-            NowTime = DateTime.Now
-            tmpTime = NowTime.Subtract(StartTime).TotalSeconds
+            tmpTime = DateTime.Now.Subtract(StartTime).TotalSeconds
             ' If starting the request already used up the timeout, it counts as an error
             ' without waiting.
             If tmpTime < CiteTimeOut Then
                 Do While ObtainStreamComp = False And ErrorFlag = False
                     Thread.Sleep(50)
                     Form1.ToolStripStatusLabel7.Text = "Get_Html " & tmpTime.ToString("N1")
-                    NowTime = DateTime.Now
-                    tmpTime = NowTime.Subtract(StartTime).TotalSeconds
+                    tmpTime = DateTime.Now.Subtract(StartTime).TotalSeconds
                     If tmpTime > CiteTimeOut Then
                         ' After cancellation the loop stops waiting, and subhtml is set to a
                         ' failure marker below.
